@@ -52,7 +52,7 @@ Public Class Form1Panel
 	End Sub
 
 	''' <summary>
-	''' Presses Open with the given port setting and address.
+	''' Sets the address and the baud rate text, then presses Open.
 	''' </summary>
 	Public Sub Open(ByVal address As String, Optional ByVal baud As String = "9600")
 		Field("txtAddress") = address

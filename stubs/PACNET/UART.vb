@@ -13,13 +13,14 @@ Public Class UART
 	''' </summary>
 	Public Shared Function Open(ByVal setting As String) As IntPtr
 		Dim parts As String() = setting.Split(","c)
+		Dim port As String = parts(0).Trim()
 		Dim baud As Integer
-		If parts.Length <> 2 OrElse parts(0).Trim() = "" OrElse Not Integer.TryParse(parts(1), baud) OrElse baud <= 0 Then
+		If parts.Length <> 2 OrElse port = "" OrElse Not Integer.TryParse(parts(1), baud) OrElse baud <= 0 Then
 			ErrHandling.Fail(ErrCode.PortSettingInvalid)
 			Return IntPtr.Zero
 		End If
 		lastHandle += 1
-		openPorts(New IntPtr(lastHandle)) = parts(0).Trim()
+		openPorts(New IntPtr(lastHandle)) = port
 		Return New IntPtr(lastHandle)
 	End Function
 
