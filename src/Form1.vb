@@ -22,7 +22,7 @@ Partial Public Class Form1
 	Private iAddress, iTotalCh As Integer
 	Private lDO_Value As UInteger
 	''' <summary>
-	''' Stays IntPtr.Zero until Open is clicked. panel1 stays disabled until then, so no I/O
+	''' Stays IntPtr.Zero until Open succeeds. panel1 stays disabled until then, so no I/O
 	''' call can run before it.
 	''' </summary>
 	Private hPort As IntPtr = IntPtr.Zero
@@ -41,9 +41,16 @@ Partial Public Class Form1
 
 
 	Private Sub btnOpen_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnOpen.Click
+		Dim code As UInteger
+
 		' The argument is "port,baud", for example "COM3,9600". Enabling panel1 here is the
-		' only thing that unlocks the I/O buttons.
+		' only thing that unlocks the I/O buttons, and a failed open leaves them locked.
 		hPort = UART.Open(cmbCOMPort.Text + "," + cmbBaudRate.Text)
+		If hPort = IntPtr.Zero Then
+			code = ErrHandling.GetLastError()
+			MessageBox.Show(CType(code, ErrCode).ToString() + vbLf + "Error Code: 0x" + code.ToString("X"))
+			Return
+		End If
 
 		btnOpen.Enabled = False
 		btnClose.Enabled = True

@@ -168,11 +168,11 @@ Public Class Form1Tests
 	Public Sub FailedCallsShowTheErrorBox()
 		Using p As New Form1Panel()
 			p.Open("10", "96x0")
-			p.Click("btnWrite")
-			p.Click("btnClose")
+			Assert.False(p.Find("panel1").Enabled)
+			Assert.True(p.Find("btnOpen").Enabled)
 			p.Open("256")
 			p.Click("btnRead")
-			Assert.Equal({"InvalidHandle" + vbLf + "Error Code: 0x10002", "ModuleNoResponse" + vbLf + "Error Code: 0x10003"}, p.Boxes)
+			Assert.Equal({"PortSettingInvalid" + vbLf + "Error Code: 0x10001", "ModuleNoResponse" + vbLf + "Error Code: 0x10003"}, p.Boxes)
 		End Using
 	End Sub
 
